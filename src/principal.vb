@@ -82,7 +82,7 @@ Public Class principal
             Me.TextBoxSplitFileName.Text = fileName
             m_SplitFileName = fileName
 
-            Me.TextBoxSplitFolder.Text = UntilFind(fileName, "\")
+            Me.TextBoxSplitFolder.Text = UntilFind(fileName, Path.DirectorySeparatorChar)
             ' UntilFind returns "C:" for a file in a drive root. Without the appended "\", that
             ' would mean the drive's current directory rather than its root.
             If Me.TextBoxSplitFolder.Text.Length < 3 Then
@@ -125,6 +125,7 @@ Public Class principal
         '* Calcula el tamaño del hacha
         numberOfParts = m_FileSize / m_NumberOfParts
         m_PieceSize = Math.Truncate(numberOfParts)
+        If m_FileSize Mod m_NumberOfParts <> 0 Then m_PieceSize += 1
         Me.TextBoxNumberOfBytesAfterSplit.Text = m_PieceSize.ToString()
         Me.xSize.Text = FormatBytes(Me.TextBoxNumberOfBytesAfterSplit.Text)
 
@@ -193,12 +194,12 @@ Public Class principal
     End Function
 
     ''' <summary>
-    ''' This makes the timer one-shot: it blanks both status labels once, 10 seconds after a Start,
-    ''' then stops.
+    ''' This makes the timer one-shot: 10 seconds after a Start, it puts the idle text back in both
+    ''' status labels once, then stops.
     ''' </summary>
     Private Sub TimerMessage_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMessage.Tick
-        Me.statusLabel.Text = ""
-        Me.joinStatusLabel.Text = ""
+        Me.statusLabel.Text = "www.fileaxe.example"
+        Me.joinStatusLabel.Text = "www.fileaxe.example"
         Me.TimerMessage.Stop()
     End Sub
 
@@ -426,7 +427,8 @@ Public Class principal
                         ' "H12". This fits the spinner's maximum of 99, and "H00" stays free for
                         ' the index file.
                         xCola = "H" & xRight("0" & m_Part.ToString(), 2)
-                        Me.m_StreamWriter = New System.IO.StreamWriter(m_SplitFolder & "\" & ReturnFileName(m_SplitFileName, "\") & "." & xCola)
+                        If Not (Me.m_StreamWriter Is Nothing) Then Me.m_StreamWriter.Close()
+                        Me.m_StreamWriter = New System.IO.StreamWriter(m_SplitFolder & "\" & ReturnFileName(m_SplitFileName, Path.DirectorySeparatorChar) & "." & xCola)
                         m_SmallParts = ReturnNumberOfParts(m_PieceSize, m_IPiece)
                     End If
 
@@ -619,7 +621,7 @@ Public Class principal
             Dim xIndex2(2) As String
             ' Only the bare file name is stored, not the folder. Join rebuilds paths from the
             ' folder the user picks. TextTotal holds the byte count set in OnFileLoad.
-            xIndex2(0) = selrelia.en_Hex(ReturnFileName(m_SplitFileName, "\"))
+            xIndex2(0) = selrelia.en_Hex(ReturnFileName(m_SplitFileName, Path.DirectorySeparatorChar))
             xIndex2(1) = selrelia.en_Hex(CType(m_NumberOfParts.ToString, String))
             xIndex2(2) = selrelia.en_Hex(CType(Me.TextTotal.Text, String))
             '
@@ -627,7 +629,7 @@ Public Class principal
             Try
                 ' FileSave clears and sets m_ErrorMessage itself, and the Finally below reads it
                 ' after this call returns.
-                FileSave(m_SplitFolder & "\" & ReturnFileName(m_SplitFileName, "\") & ".H00", xIndex2)
+                FileSave(m_SplitFolder & "\" & ReturnFileName(m_SplitFileName, Path.DirectorySeparatorChar) & ".H00", xIndex2)
                 Me.statusLabel.Text = "Todo bien! archivo .H00 ha sido creado."
                 Me.TimerMessage.Start()
             Catch ex As System.Reflection.TargetInvocationException
@@ -779,7 +781,7 @@ Public Class principal
             m_ToJoin = LoadFile(fileName)
             Me.LabelJoinFileName.Text = "File Name: " & selrelia.de_Hex(m_ToJoin(0))
             Me.LabelJoinNumberOfPieces.Text = "Numero de partes: " & selrelia.de_Hex(m_ToJoin(1))
-            Me.TextBoxJoinFolder.Text = UntilFind(fileName, "\")
+            Me.TextBoxJoinFolder.Text = UntilFind(fileName, Path.DirectorySeparatorChar)
             If Me.TextBoxJoinFolder.Text.Length < 3 Then
                 Me.TextBoxJoinFolder.Text &= "\"
             End If

@@ -1,0 +1,95 @@
+Imports System.IO
+Imports System.Threading
+Imports Xunit
+
+Public Class SplitTests
+    Private Const Title As String = "Seleccione archivo a cortar"
+
+    <Fact>
+    Public Sub SplitsIntoPartsAndIndex()
+        Dim folder As String = Hacha.NewFolder()
+        Dim data As Byte() = Hacha.WriteRandomFile(Path.Combine(folder, "data.bin"), 1500001)
+        Using app As New Hacha()
+            app.Click(Hacha.MainCut)
+            app.PickFile(Title, Path.Combine(folder, "data.bin"))
+            app.WaitWindow("File Size: 1,500,001")
+            app.Click(Hacha.PartsUp)
+            app.WaitWindow("^488.28 KB$")
+            app.Click(Hacha.Action)
+            Assert.Contains("El archivo fue cortado!", app.Message())
+            app.Key("Return")
+            Assert.True(app.Exits(30))
+        End Using
+        Dim parts As Byte()() = {1, 2, 3}.Select(Function(i) File.ReadAllBytes(Path.Combine(folder, "data.bin.H0" & i))).ToArray()
+        Assert.Equal({500001, 500001, 499999}, parts.Select(Function(p) p.Length))
+        Assert.Equal(data, parts.SelectMany(Function(p) p))
+        Assert.Equal({"646174612E62696E", "33", "31353030303031"}, File.ReadAllLines(Path.Combine(folder, "data.bin.H00")))
+        Directory.Delete(folder, True)
+    End Sub
+
+    <Fact>
+    Public Sub CancelStopsAfterThePartUnderWay()
+        Dim folder As String = Hacha.NewFolder()
+        Hacha.WriteRandomFile(Path.Combine(folder, "big.bin"), 100000000)
+        Using app As New Hacha()
+            app.Click(Hacha.MainCut)
+            app.PickFile(Title, Path.Combine(folder, "big.bin"))
+            app.WaitWindow("File Size: 100,000,000")
+            For i As Integer = 1 To 18
+                app.Click(Hacha.PartsUp)
+            Next
+            app.WaitWindow("^4.77 MB$")
+            app.Click(Hacha.Action)
+            app.Click(Hacha.CancelButton)
+            Thread.Sleep(3000)
+            Assert.InRange(Directory.GetFiles(folder, "big.bin.H*").Length, 1, 19)
+            Assert.False(File.Exists(Path.Combine(folder, "big.bin.H00")))
+            Assert.Equal("", app.Field(Hacha.FileBox))
+            Assert.Equal("", app.Field(Hacha.SplitFolderBox))
+            Assert.False(app.HasWindow("^4.77 MB$"))
+        End Using
+        Directory.Delete(folder, True)
+    End Sub
+
+    <Fact>
+    Public Sub SmallFileIsRefusedAndALaterFileStillSplits()
+        Dim folder As String = Hacha.NewFolder()
+        Hacha.WriteRandomFile(Path.Combine(folder, "small.bin"), 1000)
+        Hacha.WriteRandomFile(Path.Combine(folder, "data.bin"), 800001)
+        Using app As New Hacha()
+            app.Click(Hacha.MainCut)
+            app.PickFile(Title, Path.Combine(folder, "small.bin"))
+            Assert.Contains("El archivo debe medir mas de 360 KB., este mide", app.Message())
+            app.Key("Return")
+            Assert.Equal("", app.Field(Hacha.FileBox))
+            Assert.Equal("", app.Field(Hacha.SplitFolderBox))
+            Assert.Equal(2, Directory.GetFiles(folder).Length)
+            ' The status message's timer ticks after 10 seconds; CORTAR must still act after it.
+            Thread.Sleep(11000)
+            app.PickFile(Title, Path.Combine(folder, "data.bin"))
+            app.WaitWindow("File Size: 800,001")
+            app.Click(Hacha.Action)
+            Assert.Contains("El archivo fue cortado!", app.Message())
+        End Using
+        ' The default of 2 parts rounds the piece size up, so no byte is lost.
+        Assert.Equal(400001, New FileInfo(Path.Combine(folder, "data.bin.H01")).Length)
+        Assert.Equal(400000, New FileInfo(Path.Combine(folder, "data.bin.H02")).Length)
+        Directory.Delete(folder, True)
+    End Sub
+
+    <Fact>
+    Public Sub TooSmallPieceIsRefused()
+        Dim folder As String = Hacha.NewFolder()
+        Hacha.WriteRandomFile(Path.Combine(folder, "data.bin"), 1000001)
+        Using app As New Hacha()
+            app.Click(Hacha.MainCut)
+            app.PickFile(Title, Path.Combine(folder, "data.bin"))
+            app.WaitWindow("File Size: 1,000,001")
+            app.Click(Hacha.PartsUp)
+            app.Click(Hacha.Action)
+            Assert.Contains("Tamaño de corte muy pequeño...", app.Message())
+        End Using
+        Assert.Equal(1, Directory.GetFiles(folder).Length)
+        Directory.Delete(folder, True)
+    End Sub
+End Class

@@ -11,6 +11,7 @@ Public Class JoinTests
         Return {500001, 500001, 499999}.Select(Function(size, i) Hacha.WriteRandomFile(Path.Combine(folder, "data.bin.H0" & (i + 1)), size)).SelectMany(Function(p) p).ToArray()
     End Function
 
+    ''' <summary>Picks the index in the join panel, whose part count then shows.</summary>
     Private Shared Sub PickIndex(ByVal app As Hacha, ByVal folder As String)
         app.PickFile(Title, Path.Combine(folder, "data.bin.H00"))
         app.WaitWindow("Numero de partes: 3")

@@ -5,25 +5,31 @@ Imports Xunit
 Public Class SplitTests
     Private Const Title As String = "Seleccione archivo a cortar"
 
+    ''' <summary>Opens the split panel and picks the file, whose size then shows.</summary>
+    Private Shared Sub Choose(ByVal app As Hacha, ByVal fileName As String, ByVal fileSize As String)
+        app.Click(Hacha.MainCut)
+        app.PickFile(Title, fileName)
+        app.WaitWindow("File Size: " & fileSize)
+    End Sub
+
     <Fact>
     Public Sub SplitsIntoPartsAndIndex()
         Dim folder As String = Hacha.NewFolder()
         Dim data As Byte() = Hacha.WriteRandomFile(Path.Combine(folder, "data.bin"), 1500001)
         Using app As New Hacha()
-            app.Click(Hacha.MainCut)
-            app.PickFile(Title, Path.Combine(folder, "data.bin"))
-            app.WaitWindow("File Size: 1,500,001")
+            Choose(app, Path.Combine(folder, "data.bin"), "1,500,001")
             app.Click(Hacha.PartsUp)
             app.WaitWindow("^488.28 KB$")
             app.Click(Hacha.Action)
             Assert.Contains("El archivo fue cortado!", app.Message())
+            ' The parts are whole by the time the message shows.
+            Dim parts As Byte()() = {1, 2, 3}.Select(Function(i) File.ReadAllBytes(Path.Combine(folder, "data.bin.H0" & i))).ToArray()
+            Assert.Equal({500001, 500001, 499999}, parts.Select(Function(p) p.Length))
+            Assert.Equal(data, parts.SelectMany(Function(p) p))
+            Assert.Equal({"646174612E62696E", "33", "31353030303031"}, File.ReadAllLines(Path.Combine(folder, "data.bin.H00")))
             app.Key("Return")
             Assert.True(app.Exits(30))
         End Using
-        Dim parts As Byte()() = {1, 2, 3}.Select(Function(i) File.ReadAllBytes(Path.Combine(folder, "data.bin.H0" & i))).ToArray()
-        Assert.Equal({500001, 500001, 499999}, parts.Select(Function(p) p.Length))
-        Assert.Equal(data, parts.SelectMany(Function(p) p))
-        Assert.Equal({"646174612E62696E", "33", "31353030303031"}, File.ReadAllLines(Path.Combine(folder, "data.bin.H00")))
         Directory.Delete(folder, True)
     End Sub
 
@@ -32,9 +38,7 @@ Public Class SplitTests
         Dim folder As String = Hacha.NewFolder()
         Hacha.WriteRandomFile(Path.Combine(folder, "big.bin"), 100000000)
         Using app As New Hacha()
-            app.Click(Hacha.MainCut)
-            app.PickFile(Title, Path.Combine(folder, "big.bin"))
-            app.WaitWindow("File Size: 100,000,000")
+            Choose(app, Path.Combine(folder, "big.bin"), "100,000,000")
             For i As Integer = 1 To 18
                 app.Click(Hacha.PartsUp)
             Next
@@ -57,8 +61,7 @@ Public Class SplitTests
         Hacha.WriteRandomFile(Path.Combine(folder, "small.bin"), 1000)
         Hacha.WriteRandomFile(Path.Combine(folder, "data.bin"), 800001)
         Using app As New Hacha()
-            app.Click(Hacha.MainCut)
-            app.PickFile(Title, Path.Combine(folder, "small.bin"))
+            Choose(app, Path.Combine(folder, "small.bin"), "1,000")
             Assert.Contains("El archivo debe medir mas de 360 KB., este mide", app.Message())
             app.Key("Return")
             Assert.Equal("", app.Field(Hacha.FileBox))
@@ -82,9 +85,7 @@ Public Class SplitTests
         Dim folder As String = Hacha.NewFolder()
         Hacha.WriteRandomFile(Path.Combine(folder, "data.bin"), 1000001)
         Using app As New Hacha()
-            app.Click(Hacha.MainCut)
-            app.PickFile(Title, Path.Combine(folder, "data.bin"))
-            app.WaitWindow("File Size: 1,000,001")
+            Choose(app, Path.Combine(folder, "data.bin"), "1,000,001")
             app.Click(Hacha.PartsUp)
             app.Click(Hacha.Action)
             Assert.Contains("Tamaño de corte muy pequeño...", app.Message())

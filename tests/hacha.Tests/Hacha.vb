@@ -7,8 +7,9 @@ Imports System.Threading
 
 ''' <summary>
 ''' Runs the built hacha.exe in a process of its own, as the README starts it (mono, with
-''' MONO_IOMAP and DISPLAY from the environment), and drives its window as a user does: xdotool
-''' clicks and types on the display, and xclip reads what Ctrl+C copies from a message or a field.
+''' MONO_IOMAP and DISPLAY from the environment, in a new home), and drives its window as a user
+''' does: xdotool clicks and types on the display, and xclip reads what Ctrl+C copies from a message
+''' or a field.
 ''' Points are the form's design points, scaled to the window as Mono draws it.
 ''' </summary>
 Public NotInheritable Class Hacha
@@ -25,11 +26,15 @@ Public NotInheritable Class Hacha
     Public Shared ReadOnly JoinFolderBox As New Point(144, 119)
 
     Private ReadOnly m_Process As Process
+    Private ReadOnly m_Home As String = NewFolder()
     Private ReadOnly m_Window As Rectangle
 
     Public Sub New()
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "hacha.exe")
-        m_Process = Process.Start(New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False})
+        Dim info As New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False}
+        ' A home of its own: with none, Mono's file dialog opens on a Desktop that isn't there and refuses every path.
+        info.EnvironmentVariables("HOME") = m_Home
+        m_Process = Process.Start(info)
         Dim id As String = WaitWindow("^Hacha v4.0 .net$")
         Thread.Sleep(1000)
         Dim geometry As New Dictionary(Of String, Integer)
@@ -57,9 +62,14 @@ Public NotInheritable Class Hacha
 
     ''' <summary>Waits for a window whose name matches the pattern, and returns its id.</summary>
     Public Function WaitWindow(ByVal pattern As String, Optional ByVal seconds As Integer = 30) As String
-        Dim ids As String = Run("xdotool search --sync --name '" & pattern & "'", seconds)
-        If ids = "" Then Throw New TimeoutException("No window named " & pattern)
-        Return ids.Split(ControlChars.Lf)(0)
+        ' A search can fail at once when a window goes while it runs: search again until the time is up.
+        Dim deadline As Date = Date.Now.AddSeconds(seconds)
+        Do
+            Dim ids As String = Run("xdotool search --name '" & pattern & "'")
+            If ids <> "" Then Return ids.Split(ControlChars.Lf)(0)
+            Thread.Sleep(200)
+        Loop While Date.Now < deadline
+        Throw New TimeoutException("No window named " & pattern)
     End Function
 
     Public Function HasWindow(ByVal pattern As String) As Boolean
@@ -100,6 +110,7 @@ Public NotInheritable Class Hacha
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not m_Process.HasExited Then m_Process.Kill()
         m_Process.WaitForExit()
+        Directory.Delete(m_Home, True)
     End Sub
 
     ''' <summary>Runs a shell command, bounded in time, and returns what it printed.</summary>

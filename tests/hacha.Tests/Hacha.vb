@@ -60,10 +60,10 @@ Public NotInheritable Class Hacha
         Key("Return")
     End Sub
 
-    ''' <summary>Waits for a window whose name matches the pattern, and returns its id.</summary>
-    Public Function WaitWindow(ByVal pattern As String, Optional ByVal seconds As Integer = 30) As String
+    ''' <summary>Waits up to 30 seconds for a window whose name matches the pattern, and returns its id.</summary>
+    Public Function WaitWindow(ByVal pattern As String) As String
         ' A search can fail at once when a window goes while it runs: search again until the time is up.
-        Dim deadline As Date = Date.Now.AddSeconds(seconds)
+        Dim deadline As Date = Date.Now.AddSeconds(30)
         Do
             Dim ids As String = Run("xdotool search --name '" & pattern & "'")
             If ids <> "" Then Return ids.Split(ControlChars.Lf)(0)
@@ -114,8 +114,8 @@ Public NotInheritable Class Hacha
     End Sub
 
     ''' <summary>Runs a shell command, bounded in time, and returns what it printed.</summary>
-    Private Shared Function Run(ByVal command As String, Optional ByVal seconds As Integer = 10) As String
-        Dim info As New ProcessStartInfo("timeout", seconds & " bash -c """ & command.Replace("""", "\""") & """") With {
+    Private Shared Function Run(ByVal command As String) As String
+        Dim info As New ProcessStartInfo("timeout", "10 bash -c """ & command.Replace("""", "\""") & """") With {
             .UseShellExecute = False, .RedirectStandardOutput = True}
         Using shell As Process = Process.Start(info)
             Dim output As String = shell.StandardOutput.ReadToEnd()

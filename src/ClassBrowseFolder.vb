@@ -9,7 +9,7 @@ Public Class ClassBrowseFolder
     ''' </summary>
     Public Function ShowDialog(ByVal browseFolderTitle As String)
         With MyBrowseFolder
-            .Style = FolderNameEditor.FolderBrowserStyles.BrowseForComputer
+            .Style = FolderNameEditor.FolderBrowserStyles.RestrictToFilesystem
             .StartLocation = FolderNameEditor.FolderBrowserFolder.MyDocuments
             .Description = browseFolderTitle
             .ShowDialog() ' Display the form

@@ -22,6 +22,7 @@ Partial Class principal
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(principal))
         Me.box_principal = New System.Windows.Forms.GroupBox()
         Me.PictureBox5 = New System.Windows.Forms.PictureBox()
@@ -48,7 +49,7 @@ Partial Class principal
         Me.LabelNumberOfFiles = New System.Windows.Forms.Label()
         Me.ButtonBrowseSplitFile = New System.Windows.Forms.Button()
         Me.TextBoxSplitFileName = New System.Windows.Forms.TextBox()
-        Me.TimerMessage = New System.Windows.Forms.Timer()
+        Me.TimerMessage = New System.Windows.Forms.Timer(Me.components)
         Me.box_pegar = New System.Windows.Forms.GroupBox()
         Me.PictureBox3 = New System.Windows.Forms.PictureBox()
         Me.joinProgressBar = New System.Windows.Forms.PictureBox()

@@ -170,7 +170,7 @@ Public Class principal
 
     ''' <summary>
     ''' Binary units, with two decimals in the current culture's format. Example: 1,572,864 gives
-    ''' "1.50 MB". Only an exact 0 reaches the bytes branch, so 1 to 1023 return "". Callers pass
+    ''' "1.50 MB". 0 to 1023 take the bytes branch, and only a negative value returns "". Callers pass
     ''' the piece-size text, which converts implicitly and must therefore be numeric.
     ''' </summary>
     Private Shared Function FormatBytes(ByVal bytes As Decimal) As String
@@ -185,7 +185,7 @@ Public Class principal
         ElseIf bytes >= 1024 And bytes <= 1048575 Then
             xbytes = bytes / 1024
             Return String.Format("{0:N2}", xbytes) & " KB"
-        ElseIf bytes = 0 And bytes <= 1023 Then
+        ElseIf bytes >= 0 And bytes <= 1023 Then
             xbytes = bytes
             Return String.Format("{0:N2}", bytes) & " bytes"
         End If
@@ -483,7 +483,7 @@ Public Class principal
                     Me.xSize.Text = ""
                     Me.TextBoxNumberOfBytesAfterSplit.Text = ""
                     Me.ButtonSplitFile.Enabled = True
-                    Exit Sub
+                    Exit Try
                 End If
                 '
                 ' Do the final update of the progress bar.
@@ -495,6 +495,7 @@ Public Class principal
                 '------------------------------------------------------------------------------------------------------------------------------
             Else
                 Me.statusLabel.Text = "El tamaño ha cambiado..."
+                m_ErrorMessage = "El tamaño ha cambiado..."
                 Me.TimerMessage.Start()
                 Me.statusLabel.Text = "www.fileaxe.example"
                 Me.ButtonSplitFile.Enabled = True
@@ -685,13 +686,19 @@ Public Class principal
         Me.xSize.Text = ""
         Me.TextBoxSplitFolder.Text = ""
         Me.TextBoxNumberOfBytesAfterSplit.Text = ""
+        ' After an error or a cancel the program stays open for another split.
+        If Not String.IsNullOrEmpty(m_ErrorMessage) Or m_Cancel Then
+            xCancelar = False
+            m_Cancel = False
+            Exit Sub
+        End If
         MessageBox.Show("El archivo fue cortado!", " Fabrikam Labs", _
                         MessageBoxButtons.OK, MessageBoxIcon.Information)
         Me.box_principal.Top = -2
         Me.box_cortar.Top = 400
         Me.Refresh()
-        ' Every pass through here ends the process, via Close and then End. The field resets above
-        ' only show during this 7-second pause, which blocks the UI thread.
+        ' A split with no error or cancel ends the process, via Close and then End. The field
+        ' resets above only show during this 7-second pause, which blocks the UI thread.
         System.Threading.Thread.Sleep(7000)
         Me.Close()
         End
@@ -951,9 +958,8 @@ Public Class principal
             End If
         End If
 
-        ' This tests the index path with its 4-character extension removed. "D:\x\data.bin.H00"
-        ' becomes "D:\x\data.bin". It does not look in the destination folder.
-        If IO.File.Exists(Mid(m_JoinFileName, 1, Len(m_JoinFileName) - 4)) Then
+        ' This tests the joined file's path in the destination folder, where xPegame writes it.
+        If IO.File.Exists(m_JoinFolder & selrelia.de_Hex(m_ToJoin(0))) Then
             Dim xResult As DialogResult
 
             xResult = MessageBox.Show("File: " & Path.GetFileName(xFileName) & _
@@ -1007,10 +1013,10 @@ Public Class principal
 
                     xCola = "H" & xRight("0" & m_Part.ToString, 2)
 
-                    ' Parts are read from the destination folder, not from the index file's
-                    ' folder, so they must sit there. The extra "\" yields a doubled separator,
-                    ' which Windows path handling collapses.
-                    m_StreamReader = New System.IO.StreamReader(m_JoinFolder & "\" & joinName & "." & xCola)
+                    ' Parts are read from the index file's folder, where the split wrote them
+                    ' beside it; the destination folder only takes the joined file.
+                    If Not (m_StreamReader Is Nothing) Then m_StreamReader.Close()
+                    m_StreamReader = New System.IO.StreamReader(Path.GetDirectoryName(m_JoinFileName) & "\" & joinName & "." & xCola)
 
 
                     m_PieceSize = m_StreamReader.BaseStream.Length
@@ -1031,7 +1037,7 @@ Public Class principal
                     m_IPiece = y
                     xProgreso = CInt(((m_Part - 1) * 100 / m_NumberOfParts) + ((m_IPart * 100) / (m_SmallParts) / m_NumberOfParts))
                     '* join
-                    If xProgreso > Me.joinProgressBar.Width Then
+                    If CInt(Int(xProgreso * 319 / 100)) > Me.joinProgressBar.Width Then
                         Me.joinProgressBar.Width = CInt(Int(xProgreso * 319 / 100))
                         Me.joinProgressBar.Refresh()
                     End If

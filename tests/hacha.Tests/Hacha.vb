@@ -18,6 +18,7 @@ Public NotInheritable Class Hacha
     Public Shared ReadOnly MainCut As New Point(192, 108)
     Public Shared ReadOnly MainPaste As New Point(266, 179)
     Public Shared ReadOnly BrowseFile As New Point(303, 35)
+    Public Shared ReadOnly BrowseJoinFolder As New Point(303, 116)
     Public Shared ReadOnly PartsUp As New Point(183, 70)
     Public Shared ReadOnly Action As New Point(288, 218)
     Public Shared ReadOnly CancelButton As New Point(205, 218)
@@ -26,14 +27,15 @@ Public NotInheritable Class Hacha
     Public Shared ReadOnly JoinFolderBox As New Point(144, 119)
 
     Private ReadOnly m_Process As Process
-    Private ReadOnly m_Home As String = NewFolder()
+    ''' <summary>The program's home, which its folder dialog shows as Personal.</summary>
+    Public ReadOnly Home As String = NewFolder()
     Private ReadOnly m_Window As Rectangle
 
     Public Sub New()
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "hacha.exe")
         Dim info As New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False}
         ' A home of its own: with none, Mono's file dialog opens on a Desktop that isn't there and refuses every path.
-        info.EnvironmentVariables("HOME") = m_Home
+        info.EnvironmentVariables("HOME") = Home
         m_Process = Process.Start(info)
         Dim id As String = WaitWindow("^Hacha v4.0 .net$")
         Thread.Sleep(1000)
@@ -76,9 +78,9 @@ Public NotInheritable Class Hacha
         Return Run("xdotool search --name '" & pattern & "'") <> ""
     End Function
 
-    ''' <summary>Clicks a button of a message box, found by its text.</summary>
-    Public Sub ClickWindow(ByVal pattern As String)
-        Run("xdotool mousemove --window " & WaitWindow(pattern) & " 10 10 click 1")
+    ''' <summary>Clicks a window found by its text, such as a message box's button, at a point of its own.</summary>
+    Public Sub ClickWindow(ByVal pattern As String, Optional ByVal x As Integer = 10, Optional ByVal y As Integer = 10)
+        Run("xdotool mousemove --window " & WaitWindow(pattern) & " " & x & " " & y & " click 1")
     End Sub
 
     ''' <summary>Waits for a message box with this caption and returns the text Ctrl+C copies.</summary>
@@ -110,7 +112,7 @@ Public NotInheritable Class Hacha
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not m_Process.HasExited Then m_Process.Kill()
         m_Process.WaitForExit()
-        Directory.Delete(m_Home, True)
+        Directory.Delete(Home, True)
     End Sub
 
     ''' <summary>Runs a shell command, bounded in time, and returns what it printed.</summary>

@@ -36,6 +36,28 @@ Public Class JoinTests
     End Sub
 
     <Fact>
+    Public Sub JoinsIntoAnotherFolderAfterAskingToOverwrite()
+        Dim folder As String = Hacha.NewFolder()
+        Dim data As Byte() = WriteParts(folder, "646174612E62696E")
+        Using app As New Hacha()
+            Hacha.WriteRandomFile(Path.Combine(app.Home, "data.bin"), 1000)
+            app.Click(Hacha.MainPaste)
+            PickIndex(app, folder)
+            ' Mono's folder dialog is a tree: pick its Personal node, the program's home.
+            app.Click(Hacha.BrowseJoinFolder)
+            app.ClickWindow("^Browse For Folder$", 100, 87)
+            app.ClickWindow("^OK$")
+            app.Click(Hacha.Action)
+            Assert.Contains("existe", app.Message("^hacha$"))
+            app.ClickWindow("^Yes$")
+            Assert.Contains("El archivo fue pegado!", app.Message())
+            Assert.Equal(data, File.ReadAllBytes(Path.Combine(app.Home, "data.bin")))
+        End Using
+        Assert.Equal(4, Directory.GetFiles(folder).Length)
+        Directory.Delete(folder, True)
+    End Sub
+
+    <Fact>
     Public Sub CancelBeforeJoinStopsIt()
         Dim folder As String = Hacha.NewFolder()
         Dim data As Byte() = WriteParts(folder, "646174612E62696E")

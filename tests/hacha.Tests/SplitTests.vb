@@ -37,6 +37,7 @@ Public Class SplitTests
     Public Sub CancelStopsAfterThePartUnderWay()
         Dim folder As String = Hacha.NewFolder()
         Hacha.WriteRandomFile(Path.Combine(folder, "big.bin"), 100000000)
+        Dim data As Byte() = Hacha.WriteRandomFile(Path.Combine(folder, "data.bin"), 800001)
         Using app As New Hacha()
             Choose(app, Path.Combine(folder, "big.bin"), "100,000,000")
             For i As Integer = 1 To 18
@@ -51,6 +52,12 @@ Public Class SplitTests
             Assert.Equal("", app.Field(Hacha.FileBox))
             Assert.Equal("", app.Field(Hacha.SplitFolderBox))
             Assert.False(app.HasWindow("^4.77 MB$"))
+            ' The program stays open, and a later split starts again from the first part.
+            app.PickFile(Title, Path.Combine(folder, "data.bin"))
+            app.WaitWindow("File Size: 800,001")
+            app.Click(Hacha.Action)
+            Assert.Contains("El archivo fue cortado!", app.Message())
+            Assert.Equal(data, {1, 2}.SelectMany(Function(i) File.ReadAllBytes(Path.Combine(folder, "data.bin.H0" & i))))
         End Using
         Directory.Delete(folder, True)
     End Sub
@@ -77,6 +84,20 @@ Public Class SplitTests
         ' The default of 2 parts rounds the piece size up, so no byte is lost.
         Assert.Equal(400001, New FileInfo(Path.Combine(folder, "data.bin.H01")).Length)
         Assert.Equal(400000, New FileInfo(Path.Combine(folder, "data.bin.H02")).Length)
+        Directory.Delete(folder, True)
+    End Sub
+
+    <Fact>
+    Public Sub FileThatChangedSinceThePickIsNotSplit()
+        Dim folder As String = Hacha.NewFolder()
+        Hacha.WriteRandomFile(Path.Combine(folder, "data.bin"), 800001)
+        Using app As New Hacha()
+            Choose(app, Path.Combine(folder, "data.bin"), "800,001")
+            File.AppendAllText(Path.Combine(folder, "data.bin"), "x")
+            app.Click(Hacha.Action)
+            Assert.Contains("El tamaño ha cambiado...", app.Message("^hacha$"))
+        End Using
+        Assert.Equal(1, Directory.GetFiles(folder).Length)
         Directory.Delete(folder, True)
     End Sub
 

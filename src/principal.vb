@@ -72,7 +72,7 @@ Public Class principal
     End Sub
 
     Private Sub OnFileLoad(ByVal fileName As String)
-        Dim numberOfParts As Double
+        Dim pieceSize As Double
 
         Dim reader As System.IO.StreamReader = Nothing
 
@@ -123,8 +123,8 @@ Public Class principal
         Me.NumericUpDownNumberOfParts.Value = 2
         m_NumberOfParts = 2
         '* Calcula el tamaño del hacha
-        numberOfParts = m_FileSize / m_NumberOfParts
-        m_PieceSize = Math.Truncate(numberOfParts)
+        pieceSize = m_FileSize / m_NumberOfParts
+        m_PieceSize = Math.Truncate(pieceSize)
         If m_FileSize Mod m_NumberOfParts <> 0 Then m_PieceSize += 1
         Me.TextBoxNumberOfBytesAfterSplit.Text = m_PieceSize.ToString()
         Me.xSize.Text = FormatBytes(Me.TextBoxNumberOfBytesAfterSplit.Text)
@@ -156,16 +156,16 @@ Public Class principal
     Private Shared Function UntilFind(ByVal text As String, ByVal separator As String) As String
         '* text = "C:\Documents\balance\LOGO.GIF"
         '* separator = "\"
-        Dim iii As Integer
-        Dim Isw As String
-        Isw = ""
-        For iii = text.Length - separator.Length To 1 Step -1
-            If text.Substring(iii, separator.Length) = separator Then
-                Isw = text.Substring(0, iii)
+        Dim index As Integer
+        Dim result As String
+        result = ""
+        For index = text.Length - separator.Length To 1 Step -1
+            If text.Substring(index, separator.Length) = separator Then
+                result = text.Substring(0, index)
                 Exit For
             End If
         Next
-        Return Isw
+        Return result
     End Function
 
     ''' <summary>
@@ -204,7 +204,7 @@ Public Class principal
     End Sub
 
     Private Sub NumericUpDownNumberOfParts_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownNumberOfParts.ValueChanged
-        Dim numberOfParts As Double
+        Dim pieceSize As Double
 
         ' The control's Minimum of 2 and Maximum of 99 keep Value in range. The zero branch and
         ' the clamp below only come into play if those limits change.
@@ -219,8 +219,8 @@ Public Class principal
             '
             ' Calculate the size of each piece to split.
             '
-            numberOfParts = m_FileSize / m_NumberOfParts
-            m_PieceSize = Math.Truncate(numberOfParts)
+            pieceSize = m_FileSize / m_NumberOfParts
+            m_PieceSize = Math.Truncate(pieceSize)
             ' Rounding up means the parts always cover the whole file. Example: 1,000,001 bytes /
             ' 3 gives 333,333 remainder 2, so the piece size is 333,334.
             If m_FileSize Mod m_NumberOfParts <> 0 Then
@@ -331,14 +331,14 @@ Public Class principal
     Private Sub Split()
         '------------------------------------------------------------------------------------------------------------------------------
         '* limpia pedazos .H00 al .HNN anteriores
-        Dim buffer As String
+        Dim partName As String
         Me.statusLabel.Text = "Limpiando cortes anteriores..."
         ' This builds names beside the source file, from .H00 up to the current part count, and
         ' passes each one to selrelia.elimina before any part is written.
-        For iver As Decimal = 0 To Me.NumericUpDownNumberOfParts.Value
-            xCola = "H" & xRight("0" & iver, 2)
-            buffer = m_SplitFileName & "." & xCola
-            selrelia.elimina(buffer)
+        For part As Decimal = 0 To Me.NumericUpDownNumberOfParts.Value
+            xCola = "H" & xRight("0" & part, 2)
+            partName = m_SplitFileName & "." & xCola
+            selrelia.elimina(partName)
 
         Next
         '* avisa si hay error
@@ -384,7 +384,7 @@ Public Class principal
         Me.miProgressBar.Width = 0
         Me.miProgressBar.Visible = True
 
-        Dim j As Long, y As Long
+        Dim j As Long, blockSize As Long
 
         '------------------------------------------------------------------------------------------------------------------------------
         Try
@@ -433,12 +433,12 @@ Public Class principal
                     End If
 
                     Do While m_IPart <= m_SmallParts
-                        y = m_IPiece
+                        blockSize = m_IPiece
                         '* la ultima parte es siempre diferente
                         If (m_IPart * m_IPiece) > m_PieceSize Then
-                            ' The last block of a piece is shorter, and y restores the full block
-                            ' size afterwards. Example: a 12,000,000-byte piece copies 5,242,880,
-                            ' then 5,242,880, then 12,000,000 - 10,485,760 = 1,514,240 bytes.
+                            ' The last block of a piece is shorter, and blockSize restores the full
+                            ' block size afterwards. Example: a 12,000,000-byte piece copies
+                            ' 5,242,880, then 5,242,880, then 12,000,000 - 10,485,760 = 1,514,240 bytes.
                             m_IPiece = m_PieceSize - (((m_IPart - 1) * m_IPiece))
                         End If
                         For j = 0 To m_IPiece - 1
@@ -448,7 +448,7 @@ Public Class principal
                             ' writes raw bytes with no encoding.
                             m_StreamWriter.BaseStream.WriteByte(CByte(m_StreamReader.BaseStream.ReadByte()))
                         Next
-                        m_IPiece = y
+                        m_IPiece = blockSize
                         ' This is overall percent: finished parts plus the share of the current
                         ' part. Example: 4 parts, part 2, block 1 of 3 gives 25 + (100 / 3) / 4 =
                         ' 33.3, stored as 33.
@@ -550,16 +550,16 @@ Public Class principal
     Private Shared Function ReturnFileName(ByVal text As String, ByVal separator As String) As String
         '* text = "C:\Documents\balance\LOGO.GIF"
         '* separator = "\"
-        Dim III As Integer
-        Dim Isw As String
-        Isw = ""
-        For III = text.Length - separator.Length To 1 Step -1
-            If text.Substring(III, separator.Length) = separator Then
-                Isw = text.Substring(III + 1)
+        Dim index As Integer
+        Dim result As String
+        result = ""
+        For index = text.Length - separator.Length To 1 Step -1
+            If text.Substring(index, separator.Length) = separator Then
+                result = text.Substring(index + 1)
                 Exit For
             End If
         Next
-        Return Isw
+        Return result
     End Function
 
     ''' <summary>
@@ -619,18 +619,18 @@ Public Class principal
             ' linea 2 = numero de partes en hexa
             ' linea 3 = tamaño total del archivo en hexa
 
-            Dim xIndex2(2) As String
+            Dim xIndex(2) As String
             ' Only the bare file name is stored, not the folder. Join rebuilds paths from the
             ' folder the user picks. TextTotal holds the byte count set in OnFileLoad.
-            xIndex2(0) = selrelia.en_Hex(ReturnFileName(m_SplitFileName, Path.DirectorySeparatorChar))
-            xIndex2(1) = selrelia.en_Hex(CType(m_NumberOfParts.ToString, String))
-            xIndex2(2) = selrelia.en_Hex(CType(Me.TextTotal.Text, String))
+            xIndex(0) = selrelia.en_Hex(ReturnFileName(m_SplitFileName, Path.DirectorySeparatorChar))
+            xIndex(1) = selrelia.en_Hex(CType(m_NumberOfParts.ToString, String))
+            xIndex(2) = selrelia.en_Hex(CType(Me.TextTotal.Text, String))
             '
 
             Try
                 ' FileSave clears and sets m_ErrorMessage itself, and the Finally below reads it
                 ' after this call returns.
-                FileSave(m_SplitFolder & "\" & ReturnFileName(m_SplitFileName, Path.DirectorySeparatorChar) & ".H00", xIndex2)
+                FileSave(m_SplitFolder & "\" & ReturnFileName(m_SplitFileName, Path.DirectorySeparatorChar) & ".H00", xIndex)
                 Me.statusLabel.Text = "Todo bien! archivo .H00 ha sido creado."
                 Me.TimerMessage.Start()
             Catch ex As System.Reflection.TargetInvocationException
@@ -993,7 +993,7 @@ Public Class principal
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
     Sub xPegame()
-        Dim i As Long, y As Long
+        Dim i As Long, blockSize As Long
 
         '------------------------------------------------------------------------------------
 
@@ -1026,7 +1026,7 @@ Public Class principal
                 End If
 
                 Do While m_IPart <= m_SmallParts
-                    y = m_IPiece
+                    blockSize = m_IPiece
                     '* la ultima parte es siempre diferente
                     If (m_IPart * m_IPiece) > m_PieceSize Then
                         m_IPiece = m_PieceSize - (((m_IPart - 1) * m_IPiece))
@@ -1034,7 +1034,7 @@ Public Class principal
                     For i = 0 To m_IPiece - 1
                         m_StreamWriter.BaseStream.WriteByte(CByte(m_StreamReader.BaseStream.ReadByte()))
                     Next
-                    m_IPiece = y
+                    m_IPiece = blockSize
                     xProgreso = CInt(((m_Part - 1) * 100 / m_NumberOfParts) + ((m_IPart * 100) / (m_SmallParts) / m_NumberOfParts))
                     '* join
                     If CInt(Int(xProgreso * 319 / 100)) > Me.joinProgressBar.Width Then

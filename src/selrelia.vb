@@ -32,7 +32,7 @@ Module selrelia
     End Function
     Public Function de_Hex(ByVal HexToStr As String) As String
 
-        Dim StrToHex2 As String = ""
+        Dim sRes As String = ""
 
         Dim Count As Long
         Dim Hx As String
@@ -42,11 +42,11 @@ Module selrelia
         For Count = 1 To Len(HexToStr) Step 2
 
             Hx = Chr(Val("&H" & Mid(HexToStr, Count, 2)))
-            StrToHex2 = StrToHex2 & Hx
+            sRes = sRes & Hx
 
         Next
 
-        de_Hex = StrToHex2
+        de_Hex = sRes
 
     End Function
 End Module

@@ -1052,9 +1052,9 @@ Public Class principal
             '------------------------------------------------------------------------------------
             If (xCancelar) Then
                 m_Cancel = True
-                ' Jumps past the full-width bar update; xPegame2 still runs and closes both
+                ' Leaves past the full-width bar update; xPegame2 still runs and closes both
                 ' streams.
-                GoTo L100
+                Exit Try
             End If
 
             Me.joinProgressBar.Width = 319
@@ -1096,7 +1096,6 @@ Public Class principal
         Catch ex As Security.SecurityException
             m_ErrorMessage = ex.Message
         End Try
-L100:
         xPegame2()
     End Sub
 

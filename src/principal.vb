@@ -20,7 +20,6 @@ Public Class principal
     Private m_SplitFolder As String
     Private m_StreamWriter As System.IO.StreamWriter
     Private m_StreamReader As System.IO.StreamReader
-    Private m_StreamReader2 As System.IO.StreamReader
     ''' <summary>
     ''' This is the block size in bytes (5 * 1,048,576) for each inner pass. Progress is redrawn
     ''' once per block, so a smaller value means more frequent redraws.
@@ -32,10 +31,6 @@ Public Class principal
 
     Private xProgreso As Integer
     Private xCancelar As Boolean
-
-    Private a1 As String
-    Private a2 As String
-    Private a3 As String
 
     Public xCola As String
 
@@ -174,19 +169,13 @@ Public Class principal
     ''' the piece-size text, which converts implicitly and must therefore be numeric.
     ''' </summary>
     Private Shared Function FormatBytes(ByVal bytes As Decimal) As String
-        Dim xbytes As Decimal
-
         If bytes >= 1073741824 Then
-            xbytes = bytes / 1073741824
-            Return String.Format("{0:N2}", xbytes) & " GB"
+            Return String.Format("{0:N2}", bytes / 1073741824) & " GB"
         ElseIf bytes >= 1048576 And bytes <= 1073741823 Then
-            xbytes = bytes / 1048576
-            Return String.Format("{0:N2}", xbytes) & " MB"
+            Return String.Format("{0:N2}", bytes / 1048576) & " MB"
         ElseIf bytes >= 1024 And bytes <= 1048575 Then
-            xbytes = bytes / 1024
-            Return String.Format("{0:N2}", xbytes) & " KB"
+            Return String.Format("{0:N2}", bytes / 1024) & " KB"
         ElseIf bytes >= 0 And bytes <= 1023 Then
-            xbytes = bytes
             Return String.Format("{0:N2}", bytes) & " bytes"
         End If
 
@@ -623,8 +612,8 @@ Public Class principal
             ' Only the bare file name is stored, not the folder. Join rebuilds paths from the
             ' folder the user picks. TextTotal holds the byte count set in OnFileLoad.
             xIndex(0) = selrelia.en_Hex(ReturnFileName(m_SplitFileName, Path.DirectorySeparatorChar))
-            xIndex(1) = selrelia.en_Hex(CType(m_NumberOfParts.ToString, String))
-            xIndex(2) = selrelia.en_Hex(CType(Me.TextTotal.Text, String))
+            xIndex(1) = selrelia.en_Hex(m_NumberOfParts.ToString)
+            xIndex(2) = selrelia.en_Hex(Me.TextTotal.Text)
             '
 
             Try
